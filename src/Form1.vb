@@ -54,7 +54,12 @@ Public Class Form1
         ' gives " -port=27015 -nographics-pei -players:8 -normal -nosync -pve -sv".
         winStartInfo.Arguments = " -port=" & serverPort & " -nographics-pei -players:" & serverPlayers & parmGold & parmSync & parmPvP & " -sv"
 
-        System.Diagnostics.Process.Start(winStartInfo)
+        ' A file that cannot be launched, such as the designer default before any pick, shows why.
+        Try
+            System.Diagnostics.Process.Start(winStartInfo)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly, "Error")
+        End Try
     End Sub
 
     Private Sub slt_exedir_Click(sender As Object, e As EventArgs) Handles slt_exedir.Click

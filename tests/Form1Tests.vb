@@ -81,12 +81,14 @@ Public Class Form1Tests
         End Using
     End Sub
 
+    ' The last case starts before any file is picked.
     <Theory>
-    <InlineData("port", "8")>
-    <InlineData("27015", "eight")>
-    Sub APortOrPlayersThatIsNoNumberShowsErrorAndLaunchesNothing(port As String, players As String)
+    <InlineData("port", "8", True)>
+    <InlineData("27015", "eight", True)>
+    <InlineData("27015", "8", False)>
+    Sub APortOrPlayersThatIsNoNumberOrNoPickedFileShowsErrorAndLaunchesNothing(port As String, players As String, picked As Boolean)
         Using form = ShownForm()
-            form.OpenFileDialog1.FileName = Stub
+            If picked Then form.OpenFileDialog1.FileName = Stub
             form.tb_port.Text = port
             form.tb_players.Text = players
             form.Button1.PerformClick()
