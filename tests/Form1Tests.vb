@@ -81,7 +81,7 @@ Public Class Form1Tests
         End Using
     End Sub
 
-    ' The last case starts before any file is picked.
+    ' The last case starts before any file is picked. Each case clicks Start again while the worker is busy.
     <Theory>
     <InlineData("port", "8", True)>
     <InlineData("27015", "eight", True)>
@@ -91,6 +91,7 @@ Public Class Form1Tests
             If picked Then form.OpenFileDialog1.FileName = Stub
             form.tb_port.Text = port
             form.tb_players.Text = players
+            form.Button1.PerformClick()
             form.Button1.PerformClick()
             Assert.True(PumpUntil(Function() OpenForm("Error") IsNot Nothing), "no Error box")
             Dim box = OpenForm("Error")
